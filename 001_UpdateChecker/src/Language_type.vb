@@ -7,6 +7,7 @@ Public Structure Language_type
     Dim do_not_show_IE9 As Boolean
     Dim do_not_show_IE10 As Boolean
     Dim do_not_show_IE11 As Boolean
+    Dim do_not_show As Boolean
     ''' <summary>
     ''' Both parent arrays start as Nothing; ReDim before indexing or reading Length.
     ''' </summary>

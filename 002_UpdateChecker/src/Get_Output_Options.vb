@@ -1027,6 +1027,10 @@ Public Class Get_Output_Options
         End Try
     End Sub
 
+    Public Sub Download_updates_thread(ByVal URL_and_filepath As Object)
+        Download_File_thread(CType(URL_and_filepath, URL_Filepath))
+    End Sub
+
     Function Download_File_thread(ByVal URL_and_filepath As URL_Filepath) As Boolean
         Dim Window_position As Drawing.Point
         Dim blDone As Boolean = False

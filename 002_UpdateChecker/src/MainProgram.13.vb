@@ -162,6 +162,8 @@ L0:
                         XX_isnot_text = .Is_BPA_Name
                     Case WinMan
                         XX_bool = .Is_Other_Addition_update And .Is_Other_Addition_name = XX_text
+                    Case Else
+                        XX_bool = In_Category(Packinput(K), XX_text)
                 End Select
                 If XX_bool Then
                     If XX_text = "IE10" Then

@@ -9,12 +9,6 @@ Partial Module MainProgram
 
     'Declarations of all public variables and functions used in the program
 
-    Public Const Melnetia_Update_List_version_DATE As Double = 1.492841098868372E+17
-
-    Public Const BritenixW8VersionFile As String = "http://updates.example/version/BRITENIX_W8.txt"
-
-    Public Const britenix_special As String = "http://updates.example/"
-
 
     Public Function ShellWithErrorLevelCode(ByVal ProcessPath As String, ByVal Arguments As String) As Integer
         'Purpose: launches a program using Shell() with a hidden window,
@@ -135,7 +129,7 @@ Partial Module MainProgram
                 ReDim c(256)
                 offset = new_BRITENIX_Update_sr.Read(c, 0, 256)
 
-                new_BRITENIX_version = Convert.ToString(c).Substring(0, offset)
+                new_BRITENIX_version = New String(c, 0, offset)
                 new_BRITENIX_Update_sr.Close()
                 new_BRITENIX_Update_stream.Close()
                 new_ver_response.Close()

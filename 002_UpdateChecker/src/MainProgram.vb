@@ -14,6 +14,8 @@ Partial Module MainProgram
     ''' </summary>
     Public Const Melnetia_Update_List_version_DATE As Double = 149284109886837200.0 ' in 100 Nano Seconds
 
+    Public Const vbBell As String = ChrW(7)
+
     Public Version_Check_text As String = "check for new version"
 
     Public Version0 As Version
