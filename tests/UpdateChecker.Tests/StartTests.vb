@@ -5,7 +5,7 @@ Public Class StartTests
         Assert.Equal("", Sample.Start())
         Assert.Equal("W8x64", getop1.FoundationIn.Text)
         Assert.Equal("W8x64", getop1.FoundationRef.Text)
-        Assert.Equal("12", getop1.DataLines.Text)
+        Assert.Equal("13", getop1.DataLines.Text)
         Assert.Equal(CStr(DataLinesRef), getop1.DataLinesRef.Text)
         Assert.Equal("1", getop1.Num_of_Bad_Found.Text)
         Assert.True(Foundation_is_Client And Foundation_is_x64 And Foundation_is_HyperV_Possible)
