@@ -507,10 +507,122 @@ Partial Module MainProgram
         Next
     End Sub
 
+    ''' <summary>
+    ''' Fills the output screen: counts, the BRITENIX-State list and the folders of the command line.
+    ''' </summary>
     Public Sub Fill_Output_Screen()
+        anztyps = 0
+        For K As Integer = 1 To DataLinesAll
+            Dim T As Integer = 1
+            Do While T <= anztyps AndAlso TYPEN(T).Text <> PackInput(K).StatusOfPack
+                T += 1
+            Loop
+            If T > anztyps Then
+                anztyps = T
+                TYPEN(T).Text = PackInput(K).StatusOfPack
+                TYPEN(T).Anz = 0
+            End If
+            TYPEN(T).Anz += 1
+        Next
+        With getout
+            .Testlauf.Text = "Select Output Options"
+            .FoundationIn.Text = Foundation_Name(FoundationTypeInp)
+            .DataLines.Text = DataLinesInp
+            .num_to_Add.Text = Enumerable.Range(1, DataLinesAll).Count(Function(K) PackInput(K).StatusOfPack.Contains("ADD"))
+            .num_to_Remove.Text = Enumerable.Range(1, DataLinesAll).Count(Function(K) PackInput(K).StatusOfPack.Contains("REMOVE"))
+            .DataLinesOut.Text = getop2.DataLinesOut.Text
+            .ListView1.Items.Clear()
+            For T As Integer = 1 To anztyps
+                .ListView1.Items.Add(New ListViewItem(New String() {TYPEN(T).Text, CStr(TYPEN(T).Anz)}))
+            Next
+            .Repo_Folder.Text = Repo_Folder_Arg
+            .Working_Folder.Text = If(Working_Folder_Arg <> "", Working_Folder_Arg, System.IO.Path.GetDirectoryName(System.IO.Path.GetFullPath(Packages_File)))
+        End With
     End Sub
 
+    ''' <summary>
+    ''' Writes what the output screen has ticked into the working folder and opens the output file.
+    ''' </summary>
     Public Sub Write_Output_Files()
+        Dim Folder As String = getout.Working_Folder.Text
+        Dim System_Option As String = If(DVD_Image, "/image:" & DVD_Path, "/online")
+        Dim Separator As String = If(getout.Create_Outputfile_Excel.Checked, ";", vbTab)
+        Dim Output_File As String = Folder & "\" & System.IO.Path.GetFileNameWithoutExtension(Packages_File) & "_BRITENIX" & If(getout.Create_Outputfile_Excel.Checked, ".csv", ".txt")
+        Dim Lines As New List(Of String)
+        If Not System.IO.Directory.Exists(Folder) Then System.IO.Directory.CreateDirectory(Folder)
+
+        getout.ProgressBar1.Visible = True
+        getout.ProgressBar1.Maximum = DataLinesAll
+        getout.ProgressBar1.Value = 0
+        getout.Action_Text.Text = "Creating BRITENIX-Outputfile:"
+        getout.Outputfilename.Text = Output_File
+        Lines.Add(String.Join(Separator, {"BRITENIX-State", "KB", "Package Identity", "State", "Release Type", "Install Time", "Version",
+            "Platform", "Language", "File name", "Download link", "Superseded by", "Missing superseding updates", "Info"}))
+        For K As Integer = 1 To DataLinesAll
+            getout.ProgressBar1.Value = K
+            With PackInput(K)
+                If getout.Create_without_OK.Checked And .StatusOfPack.StartsWith("OK") And Not .StatusOfPack.Contains("REMOVE") Then Continue For
+                Lines.Add(String.Join(Separator, {.StatusOfPack, CStr(Math.Abs(.KB)), Trim(.Identity), .State, .ReleaseType, .InstallTime, .VersionText,
+                    .Plattform, .Language, .filename, Replace(.Down_load_path & "", """", ""), .SupersedingUpdates, .MissingSupersedingUpdates, .StatusInfoOfPack}))
+            End With
+        Next
+        System.IO.File.WriteAllLines(Output_File, Lines)
+
+        If getout.Create_Remover.Checked Then
+            getout.Action_Text.Text = "Creating BRITENIX-Remove.cmd :"
+            getout.Outputfilename.Text = Folder & "\Remove_OLD.cmd"
+            Lines.Clear()
+            Lines.Add("@echo off")
+            For K As Integer = 1 To DataLinesInp
+                If PackInput(K).StatusOfPack.Contains("REMOVE") Or PackInput(K).StatusOfPack.Contains("BAD") Then
+                    Lines.Add("dism " & System_Option & " /remove-package /packagename:" & Trim(PackInput(K).Identity) & " /quiet /norestart")
+                End If
+            Next
+            Lines.Add("pause")
+            System.IO.File.WriteAllText(getout.Outputfilename.Text, String.Join(vbCrLf, Lines) & vbCrLf)
+        End If
+
+        Dim Positions As Integer = Updates_to_Add
+        Do While super_ADD(Positions + 1) <> 0
+            Positions += 1
+        Loop
+        If getout.Check_for_KB2981685.Checked AndAlso PackInput(super_ADD(Positions + 1)).KB = 2981685 Then Positions += 1
+        If getout.Limit_to_75.Checked Then Positions = Math.Min(Positions, CInt(getout.MaxNumberofUpdates.Value))
+        Dim LDR_added As Boolean = False
+        If getout.Create_copier.Checked Then
+            getout.Action_Text.Text = "Creating BRITENIX-Copier.cmd :"
+            getout.Outputfilename.Text = Folder & "\Copy_Files_2_add.cmd"
+            Lines.Clear()
+            Lines.Add("@echo off")
+            For I As Integer = 1 To Positions
+                With PackInput(super_ADD(I))
+                    LDR_added = LDR_added Or .LDR_Pack
+                    Lines.Add("copy /y """ & getout.Repo_Folder.Text & "\" & .filename & """ """ & Folder & "\" & If(.LDR_Pack, "LDR", "Normal") & "\""")
+                End With
+            Next
+            Lines.Add("pause")
+            System.IO.File.WriteAllText(getout.Outputfilename.Text, String.Join(vbCrLf, Lines) & vbCrLf)
+        End If
+
+        If getout.Create_Updater.Checked Then
+            Create_Updater_cmd("Normal", DVD_Path)
+            If LDR_added Then Create_Updater_cmd("LDR", DVD_Path)
+        End If
+
+        If getout.OpenFile.Checked Then
+            Dim Viewer As String = "notepad.exe"
+            If getout.Create_Outputfile_Excel.Checked Then
+                Viewer = "excel.exe"
+            ElseIf Open_in_CSVFileView_possible Then
+                Viewer = System.IO.Path.GetFullPath("CSVFileView.exe")
+            End If
+            Try
+                Process.Start(Viewer, """" & Output_File & """")
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "BRITENIX")
+            End Try
+        End If
+        getout.Outputfilename.Text = Output_File
     End Sub
 
 End Module

@@ -12,10 +12,33 @@ Module Sample
         getop2 = New Get_Check_Options2
         getout = New Get_Output_Options
         DVD_Image = False
+        DVD_Path = ""
+        Working_Folder_Arg = ""
+        Repo_Folder_Arg = ""
         Check_for_superseded = True
         Check_for_GDR_if_LDR_present = False
         If args.Length = 0 Then args = {Path.Combine(Data, "packages.txt"), Path.Combine(Data, "reference.txt")}
         Return Start_Check(args)
+    End Function
+
+    ''' <summary>
+    ''' Runs the program from the start up to the filled output screen, with new working and
+    ''' repository folders.
+    ''' </summary>
+    Public Function Output_Screen(ByVal ParamArray Options() As String) As String
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())
+        Directory.CreateDirectory(Path.Combine(Folder, "repo"))
+        Directory.CreateDirectory(Path.Combine(Folder, "work"))
+        Dim args As New List(Of String) From {Path.Combine(Data, "packages.txt"), Path.Combine(Data, "reference.txt"),
+            "/up-dir:" & Path.Combine(Folder, "work"), "/repo-dir:" & Path.Combine(Folder, "repo")}
+        args.AddRange(Options)
+        Assert.Equal("", Start(args.ToArray()))
+        Check_Packages()
+        Build_super_ADD()
+        build_download_links()
+        Fill_Output_Screen()
+        getout.OpenFile.Checked = False
+        Return Folder
     End Function
 
     ''' <summary>
