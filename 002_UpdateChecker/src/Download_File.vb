@@ -27,6 +27,7 @@ Public Class Download_File
     Private WithEvents Downloader As FileDownloader
     Private File_Size As Long
     Private Start_Time As Date
+    Private Last_Shown As Date
 
     Public Sub New()
         Me.Text = "download"
@@ -81,6 +82,8 @@ Public Class Download_File
     End Sub
 
     Private Sub Downloader_AmountDownloadedChanged(ByVal iNewProgress As Long) Handles Downloader.AmountDownloadedChanged
+        If (Now - Last_Shown).TotalMilliseconds < 250 And iNewProgress < File_Size Then Exit Sub
+        Last_Shown = Now
         Dim seconds As Double = Math.Max((Now - Start_Time).TotalSeconds, 0.001)
         Dim bytes_per_second As Double = iNewProgress / seconds
         Download_Rates_of_Threads(Thread_number) = CLng(bytes_per_second * 8)
