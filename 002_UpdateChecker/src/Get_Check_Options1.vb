@@ -16,6 +16,14 @@ Partial Public Class Get_Check_Options1
             ' result.
             ProgressBar1.Visible = True
         End If
+        ' Screen 1's choices are locked after Continue, so that a later Load keeps them.
+        For Each Box As CheckBox In Component_Boxes().Values
+            Box.Enabled = False
+        Next
+        Check_for_Other_Addition.Enabled = False
+        Check_for_ServerAddition.Enabled = False
+        ADD_LP.Enabled = False
+        Do_not_ignore_any.Enabled = False
     End Sub
 
     Private Sub No_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CANCEL_Button.Click
@@ -945,8 +953,8 @@ Partial Public Class Get_Check_Options1
         spsuperseded_NOT_RUN.Visible = RTM_FILES_FOUND
 
         ' This pass runs before the *_change_possible flags below are computed, so on first show
-        ' it sees their initial False. The unconditional pass at the end of Load then applies the
-        ' computed flags.
+        ' it sees their initial False. The pass at the end of Load then applies the computed flags.
+        ' Both are skipped once screen 1's Continue has locked its choices.
         If Do_not_ignore_any.Enabled = True Then
             Call Set_Standard_Values()
             Call Set_Standard_Values_Other_Additions()
@@ -1119,12 +1127,14 @@ Partial Public Class Get_Check_Options1
         End Select
         ' ################ Updates mögliche Veränderungen entsprechend FoundationtypeInp bestimmen ###################
 
-        Call Set_Standard_Values()
-        ' These passes must follow the flag assignments above. The other-additions pass clears
-        ' SystemReadiness_change_possible and WinMan_change_possible for a DVD image, and
-        ' assigning the flags afterwards would undo that.
-        Call Set_Standard_Values_Other_Additions()
-        Call Set_Standard_Values_ServerAdditions()
+        If Do_not_ignore_any.Enabled = True Then
+            Call Set_Standard_Values()
+            ' These passes must follow the flag assignments above. The other-additions pass clears
+            ' SystemReadiness_change_possible and WinMan_change_possible for a DVD image, and
+            ' assigning the flags afterwards would undo that.
+            Call Set_Standard_Values_Other_Additions()
+            Call Set_Standard_Values_ServerAdditions()
+        End If
 
         ' The flags are cleared so that the caller reads only the choice made in this showing.
         JaClicked = False

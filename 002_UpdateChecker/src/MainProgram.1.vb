@@ -112,7 +112,11 @@ Partial Module MainProgram
         Get_DVD_Prohibition_Updates()
         Get_SpecialUpdates_ThatMayBeMissing_in_Reference(FoundationTypeInp)
 
-        ainput = System.IO.File.ReadAllText(Files(1)).Split(New Char() {vbCr})
+        Try
+            ainput = System.IO.File.ReadAllText(Files(1)).Split(New Char() {vbCr})
+        Catch ex As Exception
+            Return ex.Message
+        End Try
         Get_Data_From_File(Files(1), DataLinesRef, PackRef, FoundationTypeRef, Language, line11words, English_lp_installed, "ReferenceFile ", ErrorText, RefEditionName, ainput)
         If ErrorText <> "" Then Return ErrorText
 
@@ -465,13 +469,16 @@ Partial Module MainProgram
             End If
         Next
 
+        ' A screen-1 box that is ticked and locked (found or forced) and a ticked category get no
+        ' Check_XX_State, whose texts are written for what is not installed or not wanted.
         For Each Box As KeyValuePair(Of String, CheckBox) In Component_Boxes()
-            Check_XX_State(Box.Key, Box.Value.Checked, PackInput, DataLinesAll, getop2, getop1)
+            If Box.Value.Enabled Or Not Box.Value.Checked Then Check_XX_State(Box.Key, Box.Value.Checked, PackInput, DataLinesAll, getop2, getop1)
         Next
         Dim Boxes() As CheckBox = Category_Boxes()
         For I As Integer = 0 To Category_Texts.Length - 1
-            Check_XX_State(Category_Texts(I), Boxes(I).Checked, PackInput, DataLinesAll, getop2, getop1)
+            If Not Boxes(I).Checked Then Check_XX_State(Category_Texts(I), False, PackInput, DataLinesAll, getop2, getop1)
         Next
+        Cal_counters(PackInput, DataLinesAll)
         show_counters()
         For Each Screen As Form In New Form() {getop1, getop2}
             Set_Label(Screen, "DataLinesRef", DataLinesRef - Ignored_Ref)

@@ -26,6 +26,42 @@ Public Class CheckTests
     End Sub
 
     <Fact>
+    Public Sub Screen_1_choices_stay_when_screen_2_opens()
+        Dim Lines() As String = File.ReadAllLines(Path.Combine(Data, "packages.txt"))
+        RSAT_is_installed = False ' left set by the sample, whose KB2782558 is an RSAT package
+        Sample.Start(Variant_Listing(23, Lines(23).Replace("2782558", "2770816")), Path.Combine(Data, "reference.txt"))
+        Dim Screen_1 As EventHandler = Sub()
+                                           RemoveHandler getop1.Shown, Screen_1
+                                           getop1.Check_for_RSAT.Checked = True
+                                           getop1.OK_Button.PerformClick()
+                                       End Sub
+        AddHandler getop1.Shown, Screen_1
+        Assert.Equal(Windows.Forms.DialogResult.OK, getop1.ShowDialog())
+        Check_Packages()
+        AddHandler getop2.Shown, Sub() getop2.OK_Button.PerformClick()
+        Assert.Equal(Windows.Forms.DialogResult.OK, getop2.ShowDialog())
+        Check_Packages()
+        getop1.Hide()
+        Assert.True(getop1.Check_for_RSAT.Checked)
+        Assert.Equal("ADD", Pack_of(2783122).StatusOfPack)
+    End Sub
+
+    <Fact>
+    Public Sub Notes_only_for_what_is_not_installed_or_not_wanted()
+        Dim Lines() As String = File.ReadAllLines(Path.Combine(Data, "packages.txt"))
+        Sample.Start(Variant_Listing(18, Lines(18).Replace("2705129", "2761465") & vbCrLf & Lines(20).Replace("2770917", "2771753")), Path.Combine(Data, "reference.txt"))
+        getop1.Show()
+        getop1.Hide()
+        Check_Packages()
+        Assert.DoesNotContain("IE11", Pack_of(2761465).StatusInfoOfPack)
+        Assert.Equal("", Pack_of(2770917).StatusInfoOfPack & "")
+        Assert.Equal("OK", Pack_of(2771753).StatusOfPack)
+        getop2.USE_IIS.Checked = False
+        Check_Packages()
+        Assert.Equal("OK/REMOVE", Pack_of(2771753).StatusOfPack)
+    End Sub
+
+    <Fact>
     Public Sub An_unticked_component_is_removed_and_not_added()
         Sample.Start()
         getop1.Check_for_RSAT.Checked = True

@@ -20,6 +20,11 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub A_missing_reference_listing_is_refused()
+        Assert.Contains("missing.txt", Sample.Start(Path.Combine(Data, "packages.txt"), Path.Combine(Data, "missing.txt")))
+    End Sub
+
+    <Fact>
     Public Sub A_Windows_8_1_listing_is_refused()
         Dim Listing As String = Variant_Listing(13, File.ReadAllLines(Path.Combine(Data, "packages.txt"))(13).Replace("6.2.9200.16384", "6.3.9600.16384"))
         Assert.Contains("Win8.1 not supported", Sample.Start(Listing, Path.Combine(Data, "reference.txt")))
