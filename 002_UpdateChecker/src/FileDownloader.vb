@@ -64,7 +64,7 @@ Public Class FileDownloader
     WriteOnly Property CancelDownload() As Boolean
 
         Set(ByVal Value As Boolean)
-            myDownload_cancelled = True
+            myDownload_cancelled = Value
         End Set
 
     End Property
@@ -87,6 +87,8 @@ Public Class FileDownloader
         success = False
 
         MainProgram.Download_Rates_of_Threads(Thread_number) = 0
+
+        myCurrentFilenameFullPath = String.Empty
 
         Try
 
@@ -164,6 +166,7 @@ Public Class FileDownloader
                     RaiseEvent ALLFileDownloadsCancelled()
                 End If
 
+                myDownload_cancelled = False
                 Return False
 
             End If
@@ -256,6 +259,10 @@ Public Class FileDownloader
             success = False
 
         Finally
+
+            If Not myWebResponse Is Nothing Then
+                myWebResponse.Close()
+            End If
 
             If Not myTempFolder = String.Empty Then
 

@@ -57,9 +57,9 @@ Public Class Get_Check_Options2
 
     Private Sub Check1_click(sender As Object, e As EventArgs) Handles CheckBox_superseded.CheckedChanged
         ' Check_GDR_LDR is only usable while both superseded and forced LDR are checked. When it
-        ' is disabled, its state is saved in Old_Check_GDR_LDR_Checked and forced off, then
-        ' restored when it is enabled again. USE_BF_CheckedChanged repeats this rule, so keep the
-        ' two in step.
+        ' is disabled, its state is saved in Old_Check_GDR_LDR_Checked (unless it was already
+        ' disabled) and forced off, then restored when it is enabled again. USE_BF_CheckedChanged
+        ' repeats this rule, so keep the two in step.
         If Me.CheckBox_superseded.Checked And Me.CheckBox_BF.Checked _
         Then
             Me.Check_GDR_LDR.Enabled = True
@@ -67,8 +67,8 @@ Public Class Get_Check_Options2
             ' unchecked.
             Me.Check_GDR_LDR.Checked = Old_Check_GDR_LDR_Checked
         Else
+            If Me.Check_GDR_LDR.Enabled Then Old_Check_GDR_LDR_Checked = Me.Check_GDR_LDR.Checked
             Me.Check_GDR_LDR.Enabled = False
-            Old_Check_GDR_LDR_Checked = Me.Check_GDR_LDR.Checked
             Me.Check_GDR_LDR.Checked = False
         End If
     End Sub
@@ -325,8 +325,8 @@ Public Class Get_Check_Options2
             Me.Check_GDR_LDR.Enabled = True
             Me.Check_GDR_LDR.Checked = Old_Check_GDR_LDR_Checked
         Else
+            If Me.Check_GDR_LDR.Enabled Then Old_Check_GDR_LDR_Checked = Me.Check_GDR_LDR.Checked
             Me.Check_GDR_LDR.Enabled = False
-            Old_Check_GDR_LDR_Checked = Me.Check_GDR_LDR.Checked
             Me.Check_GDR_LDR.Checked = False
 
         End If

@@ -335,12 +335,15 @@ Public Class Get_Output_Options
         Else
             Create_Remover.Enabled = Old_Create_Remover_Enabled
             Create_Remover.Checked = Old_Create_Remover_Checked
-            '
-            Create_Updater.Enabled = Old_Create_Updater_Enabled
-            Create_Updater.Checked = Old_Create_Updater_Checked
-            '
-            Create_copier.Enabled = Old_Create_copier_Enabled
-            Create_copier.Checked = Old_Create_copier_Checked
+            ' A blocking branch of Check_enable_copier unchecks this box after forcing the copier
+            ' and updater off, and they stay off.
+            If Not Iam_in_Check_enable_copier Then
+                Create_Updater.Enabled = Old_Create_Updater_Enabled
+                Create_Updater.Checked = Old_Create_Updater_Checked
+                '
+                Create_copier.Enabled = Old_Create_copier_Enabled
+                Create_copier.Checked = Old_Create_copier_Checked
+            End If
 
         End If
         ' Recomputed last, because the KB box widens the download range by one position.
@@ -365,10 +368,10 @@ Public Class Get_Output_Options
             MaxNumberofUpdates.Visible = True
             limit_text.Visible = True
         Else
+            ' Saved before unchecking, and only while the box is enabled, so re-enabling the
+            ' updater restores the user's limit choice.
+            If Limit_to_75.Enabled Then Old_Limit_to_75_Checked = Limit_to_75.Checked
             Limit_to_75.Enabled = False
-            ' Saved before unchecking, so re-enabling the updater restores the user's limit
-            ' choice.
-            Old_Limit_to_75_Checked = Limit_to_75.Checked
             Limit_to_75.Checked = False
             Limit_to_75.Visible = False
             MaxNumberofUpdates.Visible = False

@@ -50,7 +50,11 @@ Partial Module MainProgram
         build_download_links()
         Fill_Output_Screen()
         If getout.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Write_Output_Files()
+        Try
+            Write_Output_Files()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "BRITENIX")
+        End Try
         getout.Testlauf.Text = "Program End"
         getout.ShowDialog()
     End Sub

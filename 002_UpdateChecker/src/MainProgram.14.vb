@@ -13,7 +13,7 @@ Partial Module MainProgram
         Static ad As Long = 0
         If ad = 0 Then ad = Val(getop2.DataLinesOut.Text)
         ' x walks a fixed slot order that must match how the arrays are filled. The last slot read
-        ' is 41, so every array needs an upper bound of at least 41. A shorter array throws an
+        ' is 40, so every array needs an upper bound of at least 40. A shorter array throws an
         ' IndexOutOfRangeException.
         Dim x As Integer = 0
         If getop2.ShowTotal.Text <> "Show Details" Then
@@ -163,8 +163,9 @@ Partial Module MainProgram
             getop2.Superseded_NUM.Text = Counters_in(x) & "   +" & Counters_ADD(x) & "   -" & Counters_remove(x)
             'NoCat_NUM
             x += 1
-            ' Slots 39 and 40 have no field on either form and are stepped over. GDRLDR_NUM
-            ' therefore reads slot 41.
+            ' Slot 39 (the GDR/LDR packages to keep) has no field on either form and is stepped
+            ' over. GDRLDR_NUM therefore reads slot 40, the GDR/LDR pairs that Cal_counters counts
+            ' after the per-package slots.
             getop2.NoCat_NUM.Text = Counters_in(x) & "   +" & Counters_ADD(x) & "   -" & Counters_remove(x)
             'FlName_counter
             x += 1
@@ -174,7 +175,7 @@ Partial Module MainProgram
 
             'GDR_NUM
             getop2.GDRLDR_NUM.Text = Counters_in(x) & "   +" & Counters_ADD(x) & "   -" & Counters_remove(x)
-            ' This leaves x at 42, and x is not read again.
+            ' This leaves x at 41, and x is not read again.
             x += 1
         Else
 
@@ -300,7 +301,7 @@ Partial Module MainProgram
             getop2.Superseded_NUM.Text = Counters_in(x) + Counters_ADD(x) - Counters_remove(x)
             'NoCat_NUM
             x += 1
-            ' As in the detail branch, slots 39 and 40 are skipped so GDRLDR_NUM reads slot 41.
+            ' As in the detail branch, slot 39 is skipped so GDRLDR_NUM reads slot 40.
             getop2.NoCat_NUM.Text = Counters_in(x) + Counters_ADD(x) - Counters_remove(x)
             'FlName_counter
             x += 1

@@ -17,7 +17,7 @@ Partial Module MainProgram
 
         Dim pro As Process
 
-        Dim ErrorLevel As Integer = 0
+        Dim ErrorLevel As Integer = -1
 
         'this value is returned if any error happens while launching the process
         Try
@@ -194,6 +194,7 @@ show_new_version:
 
         Catch ex
         Finally
+            If Not new_ver_response Is Nothing Then new_ver_response.Close()
             getop1.Update_Link.Text = Version_Check_text
             getop2.Update_Link.Text = Version_Check_text
             getout.Update_Link.Text = Version_Check_text

@@ -135,6 +135,9 @@ ByVal New_updates As String, ByRef Not_updated As String) As Integer
                     Else
                         End
                     End If
+                Else
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "BRITENIX")
+                    Exit Sub
                 End If
             End Try
             Exit Do

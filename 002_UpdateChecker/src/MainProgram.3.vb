@@ -62,9 +62,9 @@ Partial Module MainProgram
             If FileType <> "ReferenceFile " Then
 
                 ' A reference file skips this block, so ainput must already hold its lines. The
-                ' test matches "ReferenceFile " only with its trailing space. OpenAccess.ReadWrite
-                ' makes opening a read-only file throw, and the Catch returns that message.
-                FileOpen(1, FileIn, OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.LockWrite)
+                ' test matches "ReferenceFile " only with its trailing space. The file is only read,
+                ' so a read-only file opens too.
+                FileOpen(1, FileIn, OpenMode.Binary, OpenAccess.Read, OpenShare.LockWrite)
                 Daten = 0
                 If Not EOF(1) Then 'read the Unicode/ANSI information from line 1
                     line = LineInput(1)
@@ -290,8 +290,8 @@ Partial Module MainProgram
 
                 ' This is the same one-ahead strip as in the header loop. The first data line was
                 ' already stripped by the last header pass, so a blank CRLF line becomes "" and
-                ' ends the list.
-                If Left(ainput(Daten), 1) = vbLf Then
+                ' ends the list. A last line without a line break has no line after it.
+                If Daten < ainput.Length AndAlso Left(ainput(Daten), 1) = vbLf Then
                     ainput(Daten) = Mid(ainput(Daten), 2)
                 End If
                 ' The first empty line ends the package list; lines after it are not read.
@@ -861,7 +861,7 @@ Partial Module MainProgram
 
                     TmpPack.filename = TmpPack.filename & "-" & TmpPack.Plattform
                     If TmpPack.Language <> "" Then
-                        TmpPack.filename = TmpPack.filename & "-" & TmpPack.Language & "-" & ".msu"
+                        TmpPack.filename = TmpPack.filename & "-" & TmpPack.Language & ".msu"
                     Else
                         TmpPack.filename = TmpPack.filename & ".msu"
                     End If
@@ -901,10 +901,10 @@ Partial Module MainProgram
                     If TmpPack.KB = Other_Addition_Updates(Teiler).kb Then
                         TmpPack.Is_Other_Addition_update = True
                         TmpPack.Is_Other_Addition_name = Other_Addition_Updates(Teiler).name
-                        Other_Addition_is_installed = True
-                        ' For a reference file the package is flagged, but the per-addition flags
-                        ' and Other_Addition_Txt are left alone.
+                        ' For a reference file the package is flagged, but the installed flags and
+                        ' Other_Addition_Txt are left alone.
                         If FileType = "ReferenceFile " Then Exit For
+                        Other_Addition_is_installed = True
                         Select Case Other_Addition_Updates(Teiler).name
                             Case Is = BrowserChoice
                                 BrowserChoice_is_installed = True
@@ -934,7 +934,7 @@ Partial Module MainProgram
                 '___________________________________________________________________________________________________
 
 
-                Finish = (Daten > ainput.Length)
+                Finish = (Daten >= ainput.Length)
             Loop
             '___________________________________________________________________________________________________________________________________________________
             ErrorText = ""

@@ -58,8 +58,8 @@ Partial Module MainProgram
         Direct_Link(AnzDirectLinks).x86 = ""
         AnzDirectLinks += 1
         Direct_Link(AnzDirectLinks).Nr = 2768703
-        Direct_Link(AnzDirectLinks).x64 = "http://download.microsoft.com/download/0/5/6/05696537-A7C5-4CC7-AB36-4A312B56B665/Windows8-RT-KB2756872-x64.msu"
-        Direct_Link(AnzDirectLinks).x86 = "http://download.microsoft.com/download/2/B/A/2BA0BE24-CA5F-4E8E-8FCC-E08DDE80D4B1/Windows8-RT-KB2756872-x86.msu"
+        Direct_Link(AnzDirectLinks).x64 = "http://download.microsoft.com/download/2/3/3/233CA96E-8D73-49AD-87FE-2E78C1D67EDB/Windows8-RT-KB2768703-x64.msu"
+        Direct_Link(AnzDirectLinks).x86 = "http://download.microsoft.com/download/F/A/A/FAA7BB5C-AD73-4241-BB43-86778957A34C/Windows8-RT-KB2768703-x86.msu"
         AnzDirectLinks += 1
         Direct_Link(AnzDirectLinks).Nr = 2769165
         Direct_Link(AnzDirectLinks).x64 = "http://download.microsoft.com/download/5/5/4/554460AC-68BF-4879-A48E-21AE3F73A60E/Windows8-RT-KB2769165-x64.msu"

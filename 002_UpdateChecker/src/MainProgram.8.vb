@@ -153,8 +153,10 @@ Partial Module MainProgram
 
     Public Sub Get_Direct_Links()
 
-        ' Reset to 0 so a repeated call rebuilds the list instead of appending to it.
+        ' Reset to 0 and cleared so a repeated call rebuilds the list instead of appending to it,
+        ' and no field keeps a value from the sorted list of the call before.
         AnzDirectLinks = 0
+        ReDim Direct_Link(2000)
         AnzDirectLinks = AnzDirectLinks + 1
         'http://download.microsoft.com/download/3/8/E/38EF224C-337A-455C-9D9E-2385E7F31175/Windows8-RT-KB2977629-x64.msu
         'http://download.microsoft.com/download/E/A/C/EAC807F1-9E02-4CD7-9465-7A3E10B02E86/Windows8-RT-KB2977629-x86.msu

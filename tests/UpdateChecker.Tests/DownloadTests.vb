@@ -93,6 +93,22 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
+    Public Sub A_downloader_used_again_keeps_the_earlier_file_and_no_cancel()
+        Dim Folder As String = Path.Combine(Mirror.Root, "again")
+        Directory.CreateDirectory(Folder)
+        Mirror.Put("http://download.windowsupdate.com/again/first.msu", "first")
+        Mirror.Put("http://download.windowsupdate.com/again/second.msu", "second")
+        Dim Downloader As New FileDownloader
+        Assert.True(Downloader.DownloadFileWithProgress("http://download.windowsupdate.com/again/first.msu", Folder, 1, "first.msu"))
+        Assert.False(Downloader.DownloadFileWithProgress("http://download.windowsupdate.com/again/missing.msu", Folder, 1, "missing.msu"))
+        Assert.Equal("first", File.ReadAllText(Path.Combine(Folder, "first.msu")))
+        Downloader.CancelDownload = True
+        Assert.False(Downloader.DownloadFileWithProgress("http://download.windowsupdate.com/again/second.msu", Folder, 1, "second.msu"))
+        Assert.True(Downloader.DownloadFileWithProgress("http://download.windowsupdate.com/again/second.msu", Folder, 1, "second.msu"))
+        Assert.Equal("second", File.ReadAllText(Path.Combine(Folder, "second.msu")))
+    End Sub
+
+    <Fact>
     Public Sub Version_check_compares_the_version_file()
         Sample.Start()
         Dim Current As Version = GetProgramVersion()

@@ -68,6 +68,31 @@ Public Class OutputTests
         Dim Copier() As String = File.ReadAllLines(Path.Combine(Folder, "work", "Copy_Files_2_add.cmd"))
         Assert.Equal(Without + 1, Copier.Length)
         Assert.Contains("Windows8-RT-KB2981685-x64.msu", Copier(Copier.Length - 2))
+        Directory.Delete(Path.Combine(Folder, "work"), True)
+        getout.Create_Updater.Checked = False
+        Assert.False(getout.Check_for_KB2981685.Checked)
+        Assert.False(getout.Create_copier.Checked Or getout.Create_copier.Enabled Or getout.Create_Updater.Checked Or getout.Create_Updater.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub An_updater_file_that_cannot_be_opened_is_reported()
+        Dim Folder As String = Sample.Output_Screen()
+        Directory.CreateDirectory(Path.Combine(Folder, "work", "update_Normal.cmd"))
+        Dim Answer As New Windows.Forms.Timer With {.Interval = 100}
+        Dim Reported As Boolean = False
+        AddHandler Answer.Tick, Sub()
+                                    For Each Message As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
+                                        If Message.Text = "BRITENIX" Then
+                                            Reported = True
+                                            Message.DialogResult = Windows.Forms.DialogResult.OK
+                                        End If
+                                    Next
+                                End Sub
+        Answer.Start()
+        Write_Output_Files()
+        Answer.Stop()
+        Assert.True(Reported)
+        Assert.True(File.Exists(Path.Combine(Folder, "work", "Copy_Files_2_add.cmd")))
     End Sub
 
     <Fact>

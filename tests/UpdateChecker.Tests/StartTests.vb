@@ -15,6 +15,21 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub An_addition_only_in_the_reference_is_not_found_installed()
+        Dim Lines() As String = File.ReadAllLines(Path.Combine(Data, "packages.txt"))
+        Other_Addition_is_installed = False
+        Assert.Equal("", Sample.Start(Path.Combine(Data, "packages.txt"), Variant_Listing(16, Lines(16).Replace("2675614", "2790621"))))
+        Assert.False(Other_Addition_is_installed)
+    End Sub
+
+    <Fact>
+    Public Sub A_numbered_language_package_gets_its_file_name()
+        Dim Lines() As String = File.ReadAllLines(Path.Combine(Data, "packages.txt"))
+        Sample.Start(Variant_Listing(16, Lines(16).Replace("amd64~~6.2.1.0     ", "amd64~de-DE~6.2.1.0")), Path.Combine(Data, "reference.txt"))
+        Assert.Equal("Windows8-RT-KB2675614-x64-de-DE.msu", Pack_of(2675614).filename)
+    End Sub
+
+    <Fact>
     Public Sub A_listing_with_a_DISM_error_is_refused()
         Assert.Contains("Error: 740", Sample.Start(Variant_Listing(1, "Error: 740"), Path.Combine(Data, "reference.txt")))
     End Sub
