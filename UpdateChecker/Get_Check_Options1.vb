@@ -519,7 +519,7 @@ Partial Public Class Get_Check_Options1
             EssConnector_TEXT.Text = "not found"
             ' Here the box is locked for Embedded, PE or code 6. EssConnector_change_possible in
             ' Load also excludes arm.
-            If Foundation_is_Embedded Or Foundation_is_PE Or FoundationTypeInp = 6 Then
+            If Foundation_is_Embedded Or Foundation_is_PE Or FoundationTypeInp = W2012HyperV Then
                 Check_for_EssConnector.Enabled = False
                 Me.ToolTip1.SetToolTip(Check_For_EssConnector, "Doesn't apply!" & vbCrLf &
                                        "You cannot check this box!")
@@ -599,7 +599,7 @@ Partial Public Class Get_Check_Options1
             WindowsActivation_TEXT.Text = "not found"
             ' Here the box is locked for code 4, Embedded or PE. WindowsActivation_change_possible
             ' in Load uses code 4, Embedded or arm.
-            If FoundationTypeInp = 4 Or Foundation_is_Embedded Or Foundation_is_PE Then
+            If FoundationTypeInp = W2012core Or Foundation_is_Embedded Or Foundation_is_PE Then
                 Check_for_WindowsActivation.Enabled = False
                 Me.ToolTip1.SetToolTip(Check_For_WindowsActivation, "Doesn't apply!" & vbCrLf &
                                        "You cannot check this box!")
@@ -623,7 +623,7 @@ Partial Public Class Get_Check_Options1
             Check_for_ClientBPA.Checked = False
             ClientBPA_TEXT.Text = "not found"
             ' The box is tickable only for code 1, the same rule as ClientBPA_change_possible.
-            If FoundationTypeInp <> 1 Then
+            If FoundationTypeInp <> W8x64 Then
                 Check_for_ClientBPA.Enabled = False
                 Me.ToolTip1.SetToolTip(Check_For_ClientBPA, "Doesn't apply!" & vbCrLf &
                                        "You cannot check this box!")
@@ -684,7 +684,7 @@ Partial Public Class Get_Check_Options1
             CameraCodec_TEXT.Text = "not found"
             ' The box is tickable for codes 1 to 3. CameraCodec_change_possible in Load allows
             ' codes 1, 2 or arm.
-            If Not (FoundationTypeInp = 1 Or FoundationTypeInp = 2 Or FoundationTypeInp = 3) Then
+            If Not (FoundationTypeInp = W8x64 Or FoundationTypeInp = W8x86 Or FoundationTypeInp = W8arm) Then
                 Check_for_CameraCodec.Enabled = False
                 Me.ToolTip1.SetToolTip(Check_For_CameraCodec, "Doesn't apply!" & vbCrLf &
                                        "You cannot check this box!")
@@ -769,7 +769,7 @@ Partial Public Class Get_Check_Options1
             IE11_TEXT.Text = "IE11 not found"
             ' Codes 4, 17 and 18 or a PE foundation cannot take IE11, so the box stays unticked
             ' and locked.
-            If FoundationTypeInp = 4 Or FoundationTypeInp = 18 Or FoundationTypeInp = 17 Or Foundation_is_PE Then
+            If FoundationTypeInp = W2012core Or FoundationTypeInp = W7Ex86I Or FoundationTypeInp = W7Ex64I Or Foundation_is_PE Then
                 Me.ToolTip1.SetToolTip(Check_for_IE11, "IE11 cannot be installed!" & vbCrLf &
                                        "You cannot check this box!")
                 Check_for_IE11.Checked = False
@@ -967,14 +967,14 @@ Partial Public Class Get_Check_Options1
             Other_Addition_change_possible = True
             SystemReadiness_change_possible = True
         End If
-        If FoundationTypeInp = 4 Or Foundation_is_Embedded Or Foundation_is_arm Then
+        If FoundationTypeInp = W2012core Or Foundation_is_Embedded Or Foundation_is_arm Then
             LockDownManager_change_possible = False
             WindowsActivation_change_possible = False
         Else
             LockDownManager_change_possible = True
             WindowsActivation_change_possible = True
         End If
-        If FoundationTypeInp = 17 Or FoundationTypeInp = 18 Or Foundation_is_arm Then
+        If FoundationTypeInp = W7Ex64I Or FoundationTypeInp = W7Ex86I Or Foundation_is_arm Then
             WinMan_change_possible = False
         Else
             WinMan_change_possible = True
@@ -986,22 +986,22 @@ Partial Public Class Get_Check_Options1
             WinHelp_change_possible = True
             NTBackup_change_possible = True
         End If
-        If Foundation_is_Embedded Or Foundation_is_PE Or Foundation_is_arm Or FoundationTypeInp = 6 Then
+        If Foundation_is_Embedded Or Foundation_is_PE Or Foundation_is_arm Or FoundationTypeInp = W2012HyperV Then
             EssConnector_change_possible = False
         Else
             EssConnector_change_possible = True
         End If
-        If FoundationTypeInp = 1 Then
+        If FoundationTypeInp = W8x64 Then
             ClientBPA_change_possible = True
         Else
             ClientBPA_change_possible = False
         End If
-        If FoundationTypeInp = 1 Or FoundationTypeInp = 2 Or Foundation_is_arm Then
+        If FoundationTypeInp = W8x64 Or FoundationTypeInp = W8x86 Or Foundation_is_arm Then
             CameraCodec_change_possible = True
         Else
             CameraCodec_change_possible = False
         End If
-        If Foundation_is_Embedded Or FoundationTypeInp = 4 Or Foundation_is_arm Then
+        If Foundation_is_Embedded Or FoundationTypeInp = W2012core Or Foundation_is_arm Then
             DirectAccess20_change_possible = False
         Else
             DirectAccess20_change_possible = True
@@ -1110,7 +1110,7 @@ Partial Public Class Get_Check_Options1
                 ServerBPA_change_possible = False
                 RSAT_change_possible = False
                 ' Only codes 15 and 16 of this group allow IE11.
-                If FoundationTypeInp = 15 Or FoundationTypeInp = 16 Then
+                If FoundationTypeInp = W7Ex64 Or FoundationTypeInp = W7Ex86 Then
                     IE11_change_possible = True
                 Else
                     IE11_change_possible = False

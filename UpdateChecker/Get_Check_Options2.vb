@@ -119,15 +119,15 @@ Public Class Get_Check_Options2
                 USE_IIS.Checked = False
             End If
 
-            If MainProgram.FoundationTypeInp = 6 Then  ' Server 2012
+            If MainProgram.FoundationTypeInp = W2012HyperV Then  ' Server 2012
                 MSMQ_NUM.ForeColor = Color.Red
                 USE_MSMQ.Enabled = False
                 USE_MSMQ.Checked = False
             End If
 
 
-            If MainProgram.FoundationTypeInp = 8 Or _
-               MainProgram.FoundationTypeInp = 9 Or _
+            If MainProgram.FoundationTypeInp = W2012StorageStd Or _
+               MainProgram.FoundationTypeInp = W2012StorageWG Or _
                MainProgram.Foundation_is_Client Then
             Else
                 WMP_NUM.ForeColor = Color.Red
@@ -169,13 +169,13 @@ Public Class Get_Check_Options2
             End If
             ' This must stay after the Hyper-V block above. For type 6 it overrides that block and
             ' locks the box checked, even when Hyper-V is not reported as possible.
-            If MainProgram.FoundationTypeInp = 6 Then  ' Server 2012
+            If MainProgram.FoundationTypeInp = W2012HyperV Then  ' Server 2012
                 USE_HyperV.Enabled = False
                 USE_HyperV.Checked = True
             End If
 
 
-            If MainProgram.FoundationTypeInp = 5 Then
+            If MainProgram.FoundationTypeInp = W2012server Then
             Else
                 remoteFX_NUM.ForeColor = Color.Red
                 USE_remoteFX.Enabled = False

@@ -109,10 +109,9 @@ Partial Module MainProgram
         Language_codes(n).is_x64 = True
         Language_codes(n).LongName = "Norwegian (Nynorsk)"
 
-        ' The LIP count comes from the constant, not from n. It matches only because exactly 14
-        ' entries come before this line, so adding or removing an entry above it means changing
-        ' the constant too.
-        Number_of_LIPPacks = W2012EssentialsSBS
+        ' The LIP count is the number 14, not n. It matches only because exactly 14 entries come
+        ' before this line, so adding or removing an entry above it means changing the number too.
+        Number_of_LIPPacks = 14
 
         n += 1
         Language_codes(n).ShortL = "afk"

@@ -33,7 +33,7 @@ Partial Module MainProgram
 
 
             ' TxtPckInfo(n) is the expected start of the header line read when I = n, which is
-            ' ainput(n-1). Slots named by constants share this array.
+            ' ainput(n-1).
             TxtPckInfo(1) = "Current Edition :"                                      '= No of the line with the Current edition TxT
             TxtPckInfo(2) = ""
             TxtPckInfo(3) = "Deployment Image Servicing and Management tool"
@@ -45,14 +45,14 @@ Partial Module MainProgram
             TxtPckInfo(7) = ""
             TxtPckInfo(8) = "Packages listing:"
             TxtPckInfo(9) = ""
-            TxtPckInfo(W8PE_x86) = ""
-            TxtPckInfo(W8PE_x64) = "----------------------------------------------------------------------------------------------------------------- | ---------- | --------------- | ----------------"
-            TxtPckInfo(W8PE_arm) = "Package Identity                                                                                                  | State      | Release Type    | Install Time"
-            TxtPckInfo(W2012MPS) = TxtPckInfo(9)
-            TxtPckInfo(W2012EssentialsSBS) = "Microsoft-Windows-"
-            TxtPckInfo(W7Ex64) = "Package_for_KB"
-            TxtPckInfo(W7Ex86) = ""
-            TxtPckInfo(W7Ex64I) = "The operation completed successfully."
+            TxtPckInfo(10) = ""
+            TxtPckInfo(11) = "----------------------------------------------------------------------------------------------------------------- | ---------- | --------------- | ----------------"
+            TxtPckInfo(12) = "Package Identity                                                                                                  | State      | Release Type    | Install Time"
+            TxtPckInfo(13) = TxtPckInfo(9)
+            TxtPckInfo(14) = "Microsoft-Windows-"
+            TxtPckInfo(15) = "Package_for_KB"
+            TxtPckInfo(16) = ""
+            TxtPckInfo(17) = "The operation completed successfully."
             '__________________________________________________________________________________________________________
 
             'Open file and check if it is written in Unicode
@@ -199,9 +199,9 @@ Partial Module MainProgram
                             ' | Ef | Gh": Col(1)=4, Col(2)=9, Col(3)=14, Col(0)=17, giving 2,
                             ' 9-4-3=2, 14-9-3=2 and 17-14-1=2 dashes, so "-- | -- | -- | --" has
                             ' the same length and columns as the legend.
-                            TxtPckInfo(W8PE_x64) = StrDup(Col(1) - 2, "-") & " | " & StrDup(Col(2) - Col(1) - 3, "-") & " | " & StrDup(Col(3) - Col(2) - 3, "-") & " | " & StrDup(Col(0) - Col(3) - 1, "-")
+                            TxtPckInfo(11) = StrDup(Col(1) - 2, "-") & " | " & StrDup(Col(2) - Col(1) - 3, "-") & " | " & StrDup(Col(3) - Col(2) - 3, "-") & " | " & StrDup(Col(0) - Col(3) - 1, "-")
                             ' input of Legend to exiting data to be converted
-                            TxtPckInfo(W8PE_arm) = Replace(TxtPckInfo(W8PE_x64), "-", " ")
+                            TxtPckInfo(12) = Replace(TxtPckInfo(11), "-", " ")
 
                             If Mid(INILine, 1, Len(TxtPckInfo(I))) <> TxtPckInfo(I) Then
                                 Exit Sub
@@ -221,11 +221,11 @@ Partial Module MainProgram
                             ' each word lands at its column start in the space template. "Ab | Cd
                             ' | Ef | Gh" comes out as "Ab | Cd | Ef | Gh" again. This relies on
                             ' Col() from the pass with I = 11, which must run first.
-                            Mid(TxtPckInfo(W8PE_arm), 1) = line11words(1)
-                            Mid(TxtPckInfo(W8PE_arm), Col(1) + 2) = line11words(2)
-                            Mid(TxtPckInfo(W8PE_arm), Col(2) + 2) = line11words(3)
-                            Mid(TxtPckInfo(W8PE_arm), Col(3) + 2) = line11words(4)
-                            TxtPckInfo(W8PE_arm) = RTrim(TxtPckInfo(W8PE_arm))
+                            Mid(TxtPckInfo(12), 1) = line11words(1)
+                            Mid(TxtPckInfo(12), Col(1) + 2) = line11words(2)
+                            Mid(TxtPckInfo(12), Col(2) + 2) = line11words(3)
+                            Mid(TxtPckInfo(12), Col(3) + 2) = line11words(4)
+                            TxtPckInfo(12) = RTrim(TxtPckInfo(12))
                             If Mid(INILine, 1, Len(TxtPckInfo(I))) <> TxtPckInfo(I) Then
                                 Exit Sub
                             End If
@@ -311,7 +311,7 @@ Partial Module MainProgram
 
                 If RTrim(Mid(INILine, Col(3) + 2, LengthOfInstallTimeFromOwnFile)) <> "" Then
                     temp = RTrim(Mid(INILine, Col(3) + 2, LengthOfInstallTimeFromOwnFile))
-                    If LengthOfInstallTimeFromOwnFile <= W7Ex86 Then
+                    If LengthOfInstallTimeFromOwnFile <= 16 Then
 
                         TmpPack.InstallTime = (temp)
 
@@ -336,16 +336,16 @@ Partial Module MainProgram
 
 
                 ' "Microsoft-Windows-" is 18 characters, so position 19 starts the name after it.
-                If Mid(INILine, 1, Len(TxtPckInfo(W2012EssentialsSBS))) = TxtPckInfo(W2012EssentialsSBS) Then
+                If Mid(INILine, 1, Len(TxtPckInfo(14))) = TxtPckInfo(14) Then
                     EA = True
                     Line = Mid(TmpPack.Identity, 19)
                 End If
 
 
                 ' if we find Package_for_KB then line is the rest of the Identity
-                If Mid(INILine, 1, Len(TxtPckInfo(W7Ex64))) = TxtPckInfo(W7Ex64) Then
+                If Mid(INILine, 1, Len(TxtPckInfo(15))) = TxtPckInfo(15) Then
                     LineByte = True
-                    Line = Mid(TmpPack.Identity, W7Ex64)
+                    Line = Mid(TmpPack.Identity, 15)
                 Else
                     ' Any other identity containing "_for_KB" is numbered by the text after it but
                     ' is marked BAD from the start.
@@ -423,7 +423,7 @@ Partial Module MainProgram
 
                 'Get Details of Plattform ....
                 Teiler = InStr(Line, "~")
-                TmpPack.HexCode = Convert.ToInt64(Mid(Line, 1, Teiler - 1), W7Ex86)  'HEXA value to Int 64
+                TmpPack.HexCode = Convert.ToInt64(Mid(Line, 1, Teiler - 1), 16)  'HEXA value to Int 64
                 Line = Mid(Line, Teiler + 1)
 
                 Teiler = InStr(Line, "~")
@@ -584,11 +584,11 @@ Partial Module MainProgram
 
                                 Select Case TmpPack.Plattform
                                     Case "x86"
-                                        FoundationType = 2
+                                        FoundationType = W8x86
                                     Case "x64"
-                                        FoundationType = 1
+                                        FoundationType = W8x64
                                     Case "arm"
-                                        FoundationType = 3
+                                        FoundationType = W8arm
                                 End Select
 
 
@@ -615,15 +615,15 @@ Partial Module MainProgram
                                 ' "Current Edition : " or any other edition gives -7.
                                 Select Case ainput(0)
                                     Case "Current Edition : ServerWinFoundation"
-                                        FoundationType = 7
+                                        FoundationType = W2012Foundation
                                     Case "Current Edition : ServerStorageStandard"
-                                        FoundationType = 8
+                                        FoundationType = W2012StorageStd
                                     Case "Current Edition : ServerStorageWorkgroup"
-                                        FoundationType = 9
+                                        FoundationType = W2012StorageWG
                                     Case "Current Edition : ServerDatacenter", "Current Edition : ServerStandard"
-                                        FoundationType = 4
+                                        FoundationType = W2012core
                                     Case Else
-                                        FoundationType = -7
+                                        FoundationType = W2012FoundationTest
                                 End Select
 
 
@@ -658,7 +658,7 @@ Partial Module MainProgram
 
                                     FoundationType = W2012MPS
                                 Case Else
-                                    FoundationType = -7
+                                    FoundationType = W2012FoundationTest
 
                             End Select
 
@@ -680,7 +680,7 @@ Partial Module MainProgram
                                 TmpPack.KB = 1
 
                             End If
-                            FoundationType = 6
+                            FoundationType = W2012HyperV
                             TmpPack.StatusInfoOfPack = "This is a package for W2012 Hyper-V Server. "
 
 
@@ -708,7 +708,7 @@ Partial Module MainProgram
 
                             End If
                             TmpPack.StatusInfoOfPack = "This is a package for W2012 Standard Server. "
-                            FoundationType = 4
+                            FoundationType = W2012core
 
                         Case "Security-SPP-Component-SKU-ServerDatacenter-GVLK-Package"                                                 ' Server Version
 
@@ -717,7 +717,7 @@ Partial Module MainProgram
 
                             End If
                             TmpPack.StatusInfoOfPack = "This is a package for W2012 Datacenter Server. "
-                            FoundationType = 4
+                            FoundationType = W2012core
                             '______________________________________________________________________________
 
                         Case "MediaFeaturePack-OOB-Package-TopLevel"
@@ -874,7 +874,7 @@ Partial Module MainProgram
                 For Teiler = 1 To NumberOfIE11_updates
                     ' A KB in IE11_Updates counts only if the version's Major and Minor also
                     ' match, while the IE10 check below needs the KB alone.
-                    If TmpPack.KB = IE11_Updates(Teiler) And TmpPack.Version.Major = W8PE_x64 And TmpPack.Version.Minor = 4 Then
+                    If TmpPack.KB = IE11_Updates(Teiler) And TmpPack.Version.Major = 11 And TmpPack.Version.Minor = 4 Then
                         TmpPack.Is_IE11_update = True
                         Exit For
                     End If
@@ -887,7 +887,7 @@ Partial Module MainProgram
                         TmpPack.Is_IE10_update = True
                         ' Every IE10 list match marks the package, but only a matching Major
                         ' version in an own file sets IE10_is_installed.
-                        If TmpPack.Version.Major = W8PE_x86 Then
+                        If TmpPack.Version.Major = 10 Then
                             If FileType <> "ReferenceFile " Then
                                 IE10_is_installed = True
                             End If

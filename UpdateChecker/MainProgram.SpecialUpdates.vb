@@ -19,7 +19,7 @@ Partial Module MainProgram
 
             ' The same token text is written literally into every Identity at the end, so both
             ' places must change together.
-            PackSpezi(i).HexCode = Convert.ToInt64("31bf3856ad364e35", W7Ex86)
+            PackSpezi(i).HexCode = Convert.ToInt64("31bf3856ad364e35", 16)
             PackSpezi(i).InstallTime = ""
             PackSpezi(i).State = ""
             PackSpezi(i).StatusOfPack = ""

@@ -196,21 +196,21 @@ Partial Module MainProgram
     Sub Set_Foundation_Flags()
         Dim Name As String = Foundation_Name(FoundationTypeInp)
         Select Case FoundationTypeInp
-            Case 1 To 3
+            Case W8x64 To W8arm
                 Foundation_is_Client = True
-            Case 4 To 9, 13, 14, W2012FoundationTest
+            Case W2012core To W2012StorageWG, W2012MPS, W2012EssentialsSBS, W2012FoundationTest
                 Foundation_is_Server = True
-            Case 10 To 12
+            Case W8PE_x86 To W8PE_arm
                 Foundation_is_PE = True
-            Case 15 To 18
+            Case W7Ex64 To W7Ex86I
                 Foundation_is_Embedded = True
         End Select
         Foundation_is_arm = Name.EndsWith("arm")
         Foundation_is_x86 = Name.Contains("x86")
         Foundation_is_x64 = Name.Contains("x64") Or Foundation_is_Server
         Foundation_is_Enterprise = InputEditionName.Contains("Enterprise")
-        Foundation_is_HyperV_Possible = (FoundationTypeInp = W8x64) Or (FoundationTypeInp >= 4 And FoundationTypeInp <= 6)
-        Foundation_is_Cluster_Server_Possible = (FoundationTypeInp >= 4 And FoundationTypeInp <= 6) Or FoundationTypeInp = 8
+        Foundation_is_HyperV_Possible = (FoundationTypeInp = W8x64) Or (FoundationTypeInp >= W2012core And FoundationTypeInp <= W2012HyperV)
+        Foundation_is_Cluster_Server_Possible = (FoundationTypeInp >= W2012core And FoundationTypeInp <= W2012HyperV) Or FoundationTypeInp = W2012StorageStd
         Foundation_is_VMDriver_Possible = Not (Foundation_is_arm Or Foundation_is_PE)
     End Sub
 

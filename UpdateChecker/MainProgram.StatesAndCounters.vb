@@ -470,7 +470,7 @@ L0:
                 End If
                 'RemoteFX  Updates
                 index += 1
-                If .Is_RemoteFx_update And (FoundationTypeInp = 5 Or FoundationTypeInp = 4) Then
+                If .Is_RemoteFx_update And (FoundationTypeInp = W2012server Or FoundationTypeInp = W2012core) Then
                     add_counters(index, in_present, ref_added, added, remove)
                     Inst = True
                 End If

@@ -30,25 +30,22 @@ Partial Module MainProgram
             Superseded(6).Nr = 2721691 : Superseded(6).Newest = "2758694" 'F6check x86
             Superseded(7).Nr = 2724637 : Superseded(7).Newest = "2734786" 'F6check x86
             Superseded(8).Nr = 2729462 : Superseded(8).Newest = "2972212, 2898845" 'F6check x86
-            ' The literal indices jump from 9 to 19, so the named index constants below must cover
-            ' slots 10 to 18. If one of them equals a literal index, that entry is silently
-            ' overwritten. If one lies above the count set after the list, it is dropped.
             Superseded(9).Nr = 2736469 : Superseded(9).Newest = "2934106" 'F6check x86
 
             'W8PE
-            Superseded(W8PE_x86).Nr = 2737084 : Superseded(W8PE_x86).Newest = "2977303" 'vorsicht, keine andere Nummer, andere ab MS updater installation
-            Superseded(W8PE_x64).Nr = 2739459 : Superseded(W8PE_x64).Newest = "2820333" 'vorsicht, keine andere Nummer, andere ab MS updater installation
-            Superseded(W8PE_arm).Nr = 2739971 : Superseded(W8PE_arm).Newest = "2820332" 'vorsicht, keine andere Nummer, andere ab MS updater installation
+            Superseded(10).Nr = 2737084 : Superseded(10).Newest = "2977303" 'vorsicht, keine andere Nummer, andere ab MS updater installation
+            Superseded(11).Nr = 2739459 : Superseded(11).Newest = "2820333" 'vorsicht, keine andere Nummer, andere ab MS updater installation
+            Superseded(12).Nr = 2739971 : Superseded(12).Newest = "2820332" 'vorsicht, keine andere Nummer, andere ab MS updater installation
 
             'W2012
-            Superseded(W2012MPS).Nr = 2739987 : Superseded(W2012MPS).Newest = "2770917" 'Branche F6check x86
-            Superseded(W2012EssentialsSBS).Nr = 2740443 : Superseded(W2012EssentialsSBS).Newest = "2836988"
+            Superseded(13).Nr = 2739987 : Superseded(13).Newest = "2770917" 'Branche F6check x86
+            Superseded(14).Nr = 2740443 : Superseded(14).Newest = "2836988"
 
             'W7 update / upgrade nach absturz
-            Superseded(W7Ex64).Nr = 2740446 : Superseded(W7Ex64).Newest = "2756872"
-            Superseded(W7Ex86).Nr = 2740448 : Superseded(W7Ex86).Newest = "2977629"
-            Superseded(W7Ex64I).Nr = 2742614 : Superseded(W7Ex64I).Newest = "2977303"
-            Superseded(W7Ex86I).Nr = 2743978 : Superseded(W7Ex86I).Newest = "2955808"
+            Superseded(15).Nr = 2740446 : Superseded(15).Newest = "2756872"
+            Superseded(16).Nr = 2740448 : Superseded(16).Newest = "2977629"
+            Superseded(17).Nr = 2742614 : Superseded(17).Newest = "2977303"
+            Superseded(18).Nr = 2743978 : Superseded(18).Newest = "2955808"
 
             'W8EX update / upgrade nach absturz
             Superseded(19).Nr = 2744862 : Superseded(19).Newest = "2758301"
@@ -593,24 +590,22 @@ Partial Module MainProgram
             Superseded(6).Nr = 2743862 : Superseded(6).Newest = "2756872" 'F6 Bleibewert
             Superseded(7).Nr = 2744942 : Superseded(7).Newest = "2761094" 'F6 Bleibewert
             Superseded(8).Nr = 2746662 : Superseded(8).Newest = "2756872, 2778150, 2771821, 2787118, 2770041, 2792463, 2769287, 2765325, 2764506, 2761972, 2761094" 'F6 Bleibewert
-            ' As in the other list, slots 10 to 18 are expected to come from the named index
-            ' constants below, with literal indices resuming at 19.
             Superseded(9).Nr = 2748646 : Superseded(9).Newest = "2756872" 'F6 Bleibewert
 
             'W8PE
-            Superseded(W8PE_x86).Nr = 2748762 : Superseded(W8PE_x86).Newest = "2756872" 'vorsicht, keine andere Nummer, andere ab MS updater installation
-            Superseded(W8PE_x64).Nr = 2750945 : Superseded(W8PE_x64).Newest = "2778150, 2756872" 'vorsicht, keine andere Nummer, andere ab MS updater installation
-            Superseded(W8PE_arm).Nr = 2751148 : Superseded(W8PE_arm).Newest = "2778150, 2756872, 2771821" 'vorsicht, keine andere Nummer, andere ab MS updater installation
+            Superseded(10).Nr = 2748762 : Superseded(10).Newest = "2756872" 'vorsicht, keine andere Nummer, andere ab MS updater installation
+            Superseded(11).Nr = 2750945 : Superseded(11).Newest = "2778150, 2756872" 'vorsicht, keine andere Nummer, andere ab MS updater installation
+            Superseded(12).Nr = 2751148 : Superseded(12).Newest = "2778150, 2756872, 2771821" 'vorsicht, keine andere Nummer, andere ab MS updater installation
 
             'W2012
-            Superseded(W2012MPS).Nr = 2753612 : Superseded(W2012MPS).Newest = "2756872, 2778150, 2771821, 2787118, 2770041, 2792463, 2769287, 2765325, 2764506, 2761972, 2761094" 'F6 Bleibewert
-            Superseded(W2012EssentialsSBS).Nr = 2753614 : Superseded(W2012EssentialsSBS).Newest = "2756872" 'F6 Bleibewert
+            Superseded(13).Nr = 2753612 : Superseded(13).Newest = "2756872, 2778150, 2771821, 2787118, 2770041, 2792463, 2769287, 2765325, 2764506, 2761972, 2761094" 'F6 Bleibewert
+            Superseded(14).Nr = 2753614 : Superseded(14).Newest = "2756872" 'F6 Bleibewert
 
             'W7 update / upgrade nach absturz
-            Superseded(W7Ex64).Nr = 2753615 : Superseded(W7Ex64).Newest = "2756872" 'F6 Bleibewert
-            Superseded(W7Ex86).Nr = 2753676 : Superseded(W7Ex86).Newest = "2756872, 2778150, 2769287" 'F6 Bleibewert
-            Superseded(W7Ex64I).Nr = 2755076 : Superseded(W7Ex64I).Newest = "2756872" 'F6 Bleibewert
-            Superseded(W7Ex86I).Nr = 2755399 : Superseded(W7Ex86I).Newest = "2770041" 'F6 Bleibewert
+            Superseded(15).Nr = 2753615 : Superseded(15).Newest = "2756872" 'F6 Bleibewert
+            Superseded(16).Nr = 2753676 : Superseded(16).Newest = "2756872, 2778150, 2769287" 'F6 Bleibewert
+            Superseded(17).Nr = 2755076 : Superseded(17).Newest = "2756872" 'F6 Bleibewert
+            Superseded(18).Nr = 2755399 : Superseded(18).Newest = "2770041" 'F6 Bleibewert
 
             'W8EX update / upgrade nach absturz
             Superseded(19).Nr = 2755855 : Superseded(19).Newest = "2756872, 2761094" 'F6 Bleibewert

@@ -152,7 +152,7 @@ ByVal New_updates As String, ByRef Not_updated As String) As Integer
             Next
         Else
             fileout.WriteLine("        set Option=/image:" & DVD_PATH)
-            For lines = W2012MPS To totallines - 1
+            For lines = 13 To totallines - 1
                 fileout.WriteLine(strfile_content(lines))
             Next
         End If

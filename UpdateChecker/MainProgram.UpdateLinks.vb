@@ -76,36 +76,35 @@ Partial Module MainProgram
             Update_Link(9).x64 = "Client and Server"
             Update_Link(9).x86 = "Client"
 
-            ' These index names must resolve to 10 through 18 so the slots stay contiguous. Any
-            ' slot in 1 to AnzUpdateLinks that is never assigned keeps Nr 0 from the reset and
+            ' Any slot in 1 to AnzUpdateLinks that is never assigned keeps Nr 0 from the reset and
             ' would sort ahead of every real update.
-            Update_Link(W8PE_x86).Nr = 2638243
-            Update_Link(W8PE_x86).x64 = "Client and Server/Fixit"
-            Update_Link(W8PE_x86).x86 = "Client/Fixit"
-            Update_Link(W8PE_x64).Nr = 2693643
-            Update_Link(W8PE_x64).x64 = "Client/RSAT"
-            Update_Link(W8PE_x64).x86 = "Client/RSAT"
-            Update_Link(W8PE_arm).Nr = 2703761
-            Update_Link(W8PE_arm).x64 = "Client/Additions"
-            Update_Link(W8PE_arm).x86 = "Client/Additions"
-            Update_Link(W2012MPS).Nr = 2711727
-            Update_Link(W2012MPS).x64 = "Client and Server/Fixit"
-            Update_Link(W2012MPS).x86 = "Client/Fixit"
-            Update_Link(W2012EssentialsSBS).Nr = 2716529
-            Update_Link(W2012EssentialsSBS).x64 = "Client and Server/Fixit"
-            Update_Link(W2012EssentialsSBS).x86 = "Client/Fixit"
-            Update_Link(W7Ex64).Nr = 2723161
-            Update_Link(W7Ex64).x64 = "Client and Server/Additions (NON .msu)"
-            Update_Link(W7Ex64).x86 = "Client/Additions (NON .msu)"
-            Update_Link(W7Ex86).Nr = 2727528
-            Update_Link(W7Ex86).x64 = "Client and Server"
-            Update_Link(W7Ex86).x86 = "Client"
-            Update_Link(W7Ex64I).Nr = 2732814
-            Update_Link(W7Ex64I).x64 = "Client and Server/Fixit"
-            Update_Link(W7Ex64I).x86 = "Client/Fixit"
-            Update_Link(W7Ex86I).Nr = 2736693
-            Update_Link(W7Ex86I).x64 = "Client and Server/Net35"
-            Update_Link(W7Ex86I).x86 = "Client/Net35"
+            Update_Link(10).Nr = 2638243
+            Update_Link(10).x64 = "Client and Server/Fixit"
+            Update_Link(10).x86 = "Client/Fixit"
+            Update_Link(11).Nr = 2693643
+            Update_Link(11).x64 = "Client/RSAT"
+            Update_Link(11).x86 = "Client/RSAT"
+            Update_Link(12).Nr = 2703761
+            Update_Link(12).x64 = "Client/Additions"
+            Update_Link(12).x86 = "Client/Additions"
+            Update_Link(13).Nr = 2711727
+            Update_Link(13).x64 = "Client and Server/Fixit"
+            Update_Link(13).x86 = "Client/Fixit"
+            Update_Link(14).Nr = 2716529
+            Update_Link(14).x64 = "Client and Server/Fixit"
+            Update_Link(14).x86 = "Client/Fixit"
+            Update_Link(15).Nr = 2723161
+            Update_Link(15).x64 = "Client and Server/Additions (NON .msu)"
+            Update_Link(15).x86 = "Client/Additions (NON .msu)"
+            Update_Link(16).Nr = 2727528
+            Update_Link(16).x64 = "Client and Server"
+            Update_Link(16).x86 = "Client"
+            Update_Link(17).Nr = 2732814
+            Update_Link(17).x64 = "Client and Server/Fixit"
+            Update_Link(17).x86 = "Client/Fixit"
+            Update_Link(18).Nr = 2736693
+            Update_Link(18).x64 = "Client and Server/Net35"
+            Update_Link(18).x86 = "Client/Net35"
 
             ' Entries such as this one set only x64, so their x86 stays "" from the reset.
             Update_Link(19).Nr = 2740017
@@ -1093,24 +1092,24 @@ Partial Module MainProgram
             Update_Link(9).Nr = 2756872
             Update_Link(9).arm = "Client"
 
-            Update_Link(W8PE_x86).Nr = 2758246
-            Update_Link(W8PE_x86).arm = "Client"
-            Update_Link(W8PE_x64).Nr = 2761094
-            Update_Link(W8PE_x64).arm = "Client"
-            Update_Link(W8PE_arm).Nr = 2761226
-            Update_Link(W8PE_arm).arm = "Client"
-            Update_Link(W2012MPS).Nr = 2761969
-            Update_Link(W2012MPS).arm = "Client"
-            Update_Link(W2012EssentialsSBS).Nr = 2761972
-            Update_Link(W2012EssentialsSBS).arm = "Client"
-            Update_Link(W7Ex64).Nr = 2763342
-            Update_Link(W7Ex64).arm = "Client"
-            Update_Link(W7Ex86).Nr = 2764506
-            Update_Link(W7Ex86).arm = "Client"
-            Update_Link(W7Ex64I).Nr = 2764530
-            Update_Link(W7Ex64I).arm = "Client"
-            Update_Link(W7Ex86I).Nr = 2764870
-            Update_Link(W7Ex86I).arm = "Client"
+            Update_Link(10).Nr = 2758246
+            Update_Link(10).arm = "Client"
+            Update_Link(11).Nr = 2761094
+            Update_Link(11).arm = "Client"
+            Update_Link(12).Nr = 2761226
+            Update_Link(12).arm = "Client"
+            Update_Link(13).Nr = 2761969
+            Update_Link(13).arm = "Client"
+            Update_Link(14).Nr = 2761972
+            Update_Link(14).arm = "Client"
+            Update_Link(15).Nr = 2763342
+            Update_Link(15).arm = "Client"
+            Update_Link(16).Nr = 2764506
+            Update_Link(16).arm = "Client"
+            Update_Link(17).Nr = 2764530
+            Update_Link(17).arm = "Client"
+            Update_Link(18).Nr = 2764870
+            Update_Link(18).arm = "Client"
             Update_Link(19).Nr = 2765325
             Update_Link(19).arm = "Client"
             Update_Link(20).Nr = 2768698
