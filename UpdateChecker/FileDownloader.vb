@@ -72,7 +72,7 @@ Public Class FileDownloader
     Public Function DownloadFileWithProgress(URL As String, Location As String, Thread_number As Integer, filename As String) As Boolean
 
         ' Downloads the file to the location specified
-        Dim myWebClient As HttpWebRequest
+        Dim myWebRequest As HttpWebRequest
         Dim myWebResponse As HttpWebResponse
         Dim myFileDownload As FileStream
         Dim myByteBuffer() As Byte
@@ -96,24 +96,22 @@ Public Class FileDownloader
 
             ReDim myByteBuffer(lBufferSize)
 
-            ReDim myByteBuffer(lBufferSize)
-
             Dim oUri As System.Uri = New System.Uri(URL)
 
-            myWebClient = DirectCast(WebRequest.Create(oUri), HttpWebRequest)
+            myWebRequest = DirectCast(WebRequest.Create(oUri), HttpWebRequest)
 
-            myWebClient.Timeout = 10000
+            myWebRequest.Timeout = 10000
 
             If URL.StartsWith("http://downloads.example/") Then
 
-                myWebClient.UserAgent = BRITENIX_UserAgent
+                myWebRequest.UserAgent = BRITENIX_UserAgent
 
-                myWebClient.Headers("From") = myWebClient.UserAgent
+                myWebRequest.Headers("From") = myWebRequest.UserAgent
 
             End If
 
             Application.DoEvents()
-            myWebResponse = DirectCast(myWebClient.GetResponse(), HttpWebResponse)
+            myWebResponse = DirectCast(myWebRequest.GetResponse(), HttpWebResponse)
             myCurrentFilename = filename
             myCurrentFileSize = myWebResponse.ContentLength
             myCurrentFileDate = myWebResponse.LastModified.ToLocalTime()
@@ -144,7 +142,7 @@ Public Class FileDownloader
 
                 End If
 
-                If Object.Equals(MainProgram.cancel_all_downloads, 1) Then
+                If MainProgram.cancel_all_downloads = 1 Then
                     myDownload_cancelled = True
                 End If
 
@@ -154,7 +152,7 @@ Public Class FileDownloader
             oReadStream.Close()
             myFileDownload.Close()
             myWebResponse.Close()
-            myWebClient.Abort()
+            myWebRequest.Abort()
 
             If myDownload_cancelled = True Then
 
@@ -162,7 +160,7 @@ Public Class FileDownloader
                     File.Delete(myTempFilename)
                 End If
 
-                If Object.Equals(MainProgram.cancel_all_downloads, 1) Then
+                If MainProgram.cancel_all_downloads = 1 Then
                     RaiseEvent ALLFileDownloadsCancelled()
                 End If
 
@@ -290,8 +288,6 @@ Public Class FileDownloader
         Dim CurrentFileInfo As FileInfo = New FileInfo(Reference_file)
 
         Using originalFileStream As FileStream = CurrentFileInfo.OpenRead()
-
-            Dim filePath As String = CurrentFileInfo.FullName
 
             Using decompressedFileStream As FileStream = File.Create(newFileName)
 

@@ -1,7 +1,5 @@
 Partial Public Class Get_Check_Options1
 
-    Dim blick As String
-
     Private Sub YES_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' Setting DialogResult ends a modal ShowDialog in either branch below.
         DialogResult = DialogResult.OK
@@ -949,7 +947,7 @@ Partial Public Class Get_Check_Options1
         End If
 
 
-        ' Visibility is set on each load. Blinking starts only from Timer2_Change.
+        ' Visibility is set on each load. Blinking starts only from spsuperseded_NOT_RUN_TextChanged.
         spsuperseded_NOT_RUN.Visible = RTM_FILES_FOUND
 
         ' This pass runs before the *_change_possible flags below are computed, so on first show
@@ -1157,7 +1155,7 @@ Partial Public Class Get_Check_Options1
     ''' A non-empty count starts the blink and shows the "BAD :" caption. An empty text stops the
     ''' blink and hides both.
     ''' </summary>
-    Private Sub Timer1_Change(sender As Object, e As EventArgs) Handles Num_of_Bad_Found.TextChanged
+    Private Sub Num_of_Bad_Found_TextChanged(sender As Object, e As EventArgs) Handles Num_of_Bad_Found.TextChanged
         If Num_of_Bad_Found.Text <> "" Then
             Timer1.Interval = 1000
             Timer1.Start()
@@ -1191,7 +1189,7 @@ Partial Public Class Get_Check_Options1
     ''' This also runs during InitializeComponent, when the designer assigns the label text, so
     ''' RTM_FILES_FOUND is read at construction.
     ''' </summary>
-    Private Sub Timer2_Change(sender As Object, e As EventArgs) Handles spsuperseded_NOT_RUN.TextChanged
+    Private Sub spsuperseded_NOT_RUN_TextChanged(sender As Object, e As EventArgs) Handles spsuperseded_NOT_RUN.TextChanged
         If RTM_FILES_FOUND = True Then
             Timer2.Start()
             Timer2.Interval = 1000

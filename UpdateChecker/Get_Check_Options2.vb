@@ -1,5 +1,4 @@
 Public Class Get_Check_Options2
-    Dim blick As String
 
 
     ' ----------------------------------------------------------------
@@ -55,7 +54,7 @@ Public Class Get_Check_Options2
     ' Handle Checkbox settings GDR/LDR ----------------------------------
     ' ------------------------------------------------------------------
 
-    Private Sub Check1_click(sender As Object, e As EventArgs) Handles CheckBox_superseded.CheckedChanged
+    Private Sub CheckBox_superseded_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_superseded.CheckedChanged
         ' Check_GDR_LDR is only usable while both superseded and forced LDR are checked. When it
         ' is disabled, its state is saved in Old_Check_GDR_LDR_Checked (unless it was already
         ' disabled) and forced off, then restored when it is enabled again. USE_BF_CheckedChanged
@@ -182,7 +181,7 @@ Public Class Get_Check_Options2
                 USE_remoteFX.Checked = False
             End If
 
-            ' Setting Checked fires Check1_click, which changes Check_GDR_LDR. The next lines then
+            ' Setting Checked fires CheckBox_superseded_CheckedChanged, which changes Check_GDR_LDR. The next lines then
             ' recompute its Enabled state from both parents.
             Me.CheckBox_superseded.Checked = MainProgram.Check_for_superseded
 
@@ -255,7 +254,7 @@ Public Class Get_Check_Options2
     ''' An empty text stops the blinking and hides the BAD row. Any other text starts blinking with
     ''' a 1 s first phase.
     ''' </summary>
-    Private Sub Timer1_Change(sender As Object, e As EventArgs) Handles Num_of_Bad_Found.TextChanged
+    Private Sub Num_of_Bad_Found_TextChanged(sender As Object, e As EventArgs) Handles Num_of_Bad_Found.TextChanged
         If Me.Num_of_Bad_Found.Text = "" Then
             Me.Timer1.Stop()
             Me.Label14.Visible = False
@@ -292,7 +291,7 @@ Public Class Get_Check_Options2
     ''' Blinking is driven by RTM_FILES_FOUND, not by the label text itself. The text change only
     ''' triggers the check.
     ''' </summary>
-    Private Sub Timer2_Change(sender As Object, e As EventArgs) Handles spsuperseded_NOT_RUN.TextChanged
+    Private Sub spsuperseded_NOT_RUN_TextChanged(sender As Object, e As EventArgs) Handles spsuperseded_NOT_RUN.TextChanged
         If MainProgram.RTM_FILES_FOUND Then
             Me.Timer2.Start()
             Me.Timer2.Interval = 1000
@@ -316,7 +315,7 @@ Public Class Get_Check_Options2
 
     ''' <summary>
     ''' This refreshes its own tooltip first, then applies the same Check_GDR_LDR rule as
-    ''' Check1_click.
+    ''' CheckBox_superseded_CheckedChanged.
     ''' </summary>
     Private Sub USE_BF_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_BF.CheckedChanged
         Set_Tooltip_text("forced LDR", CheckBox_BF, CheckBox_BF.Checked, CheckBox_BF)

@@ -583,7 +583,6 @@ Public Class Get_Output_Options
         ' Anzahl der Updates
         Dim index As Integer
         Dim index_repo_folder As String
-        Dim index_down_load_file As String
         Dim fileread_Exist As Boolean
         Dim fileread_Exist_down_load As Boolean
         '
@@ -759,11 +758,11 @@ Public Class Get_Output_Options
         ' The new limit is stored only if no other writer changed it since the read.
         Interlocked.CompareExchange(MainProgram.MaxNumberofThreads, Convert.ToInt32(Me.UpDownBox_MaxNumberofThreads.Value), Inkrement_number)
         '
-        Dim test1 As Boolean = Interlocked.Read(MainProgram.Number_of_Threads_Running) > 0
-        Dim test2 As Boolean = Interlocked.Read(MainProgram.Number_of_Threads_Running) < Interlocked.Read(MainProgram.MaxNumberofThreads)
+        Dim Downloads_running As Boolean = Interlocked.Read(MainProgram.Number_of_Threads_Running) > 0
+        Dim Below_thread_limit As Boolean = Interlocked.Read(MainProgram.Number_of_Threads_Running) < Interlocked.Read(MainProgram.MaxNumberofThreads)
         ' Adds threads only while a download runs and fewer than the new maximum are alive.
         ' Lowering the limit is handled by the threads themselves.
-        If (test1 And test2) Then
+        If (Downloads_running And Below_thread_limit) Then
             CreateThreads()
             '
         ElseIf (MainProgram.MaxNumberofThreads = 0) And (Interlocked.Read(MainProgram.Number_of_Threads_Running)) = 0 Then
@@ -941,14 +940,12 @@ Public Class Get_Output_Options
                 If MainProgram.cancel_all_downloads = 1 Then Exit Sub
                 '
                 Index = CInt(Thread_number)
-                Dim read_000 As Integer = 0
 
                 ' The cursor is read and advanced under one lock, so two threads never claim the
                 ' same position. With the cursor at 4 and the last index 5, one thread takes 4,
                 ' the next takes 5, and a third sees 6 and leaves.
                 SyncLock mySyncLockValue
-                    read_000 = Interlocked.Read(Next_file_to_test)
-                    Index = read_000
+                    Index = Interlocked.Read(Next_file_to_test)
                     '
                     'Stop when there is no file left to test
                     If Index > Index_of_last_Update_to_Download Then

@@ -1,8 +1,5 @@
 Imports System.Net.Mail
-Imports BRITENIX.Classes
 Imports Microsoft.VisualBasic.CompilerServices
-Imports UpdateChecker.clsPublicVariables
-Imports UpdateChecker.clsPublicVariables.UpdateTyp
 
 Partial Module MainProgram
 
@@ -223,7 +220,7 @@ Partial Module MainProgram
         Dim x86_Link As String = ""
         Dim Suffix As String = ""
 
-        Dim ClassNr, posIN, posV, vVersion, posPlattform As Integer
+        Dim posIN, posV, vVersion, posPlattform As Integer
         If update.Is_IE11_update = True Then Suffix = "IE11"
         ' The name is uppercased so "-v2" is found as "-V".
         posV = UCase(update.filename).IndexOf("-V")

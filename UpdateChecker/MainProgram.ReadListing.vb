@@ -21,7 +21,7 @@ Partial Module MainProgram
             Dim Finish As Boolean, INILine As String, Daten As Long
             Dim LineByte As Boolean, EA As Boolean, BF As Boolean
             Dim TmpPack As Package
-            Dim AEsATabs As New System.Text.ASCIIEncoding
+            Dim ascii As New System.Text.ASCIIEncoding
             Dim ReadAllText As System.IO.StreamReader
             Dim LengthOfInstallTimeFromOwnFile As Integer
 
@@ -29,7 +29,7 @@ Partial Module MainProgram
             Dim format As System.Text.Encoding
 
             ' ASCIIEncoding turns every byte above 127 into "?".
-            format = AEsATabs                   ' Set to ANSII as's FP's default format
+            format = ascii                   ' Set to ANSII as's FP's default format
 
 
             ' TxtPckInfo(n) is the expected start of the header line read when I = n, which is

@@ -96,7 +96,7 @@ Partial Module MainProgram
         Dim server_path As Uri
         Dim offset As Integer
         Dim last_mod As Date
-        Dim [long] As Integer
+        Dim version_file_length As Integer
         Dim new_BRITENIX_version As String
         Dim ex As Exception
         Dim c() As Char
@@ -119,7 +119,7 @@ Partial Module MainProgram
             new_ver_response = CType(new_ver_http.GetResponse(), HttpWebResponse)
             If new_ver_response.StatusCode = HttpStatusCode.OK Then
                 last_mod = new_ver_response.LastModified.ToLocalTime
-                [long] = CType(new_ver_response.ContentLength, Integer)
+                version_file_length = CType(new_ver_response.ContentLength, Integer)
 
                 'Start downloading file
                 new_BRITENIX_Update_stream = new_ver_response.GetResponseStream()
