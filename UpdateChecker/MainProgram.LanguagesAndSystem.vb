@@ -709,7 +709,6 @@ Partial Module MainProgram
     End Sub
 
     Public Function Check_for_pending_updates(ByRef Pack() As Package, ByVal DataLines As Integer) As Boolean
-        Dim PatchScheduled As Boolean = False
         Dim i As Integer
         For i = 1 To DataLines
             ' The match is a case-insensitive substring test, so any State containing "pending"
@@ -717,7 +716,7 @@ Partial Module MainProgram
             ' The function returns at the first hit, and with DataLines 0 the result is False.
             If Pack(i).State.ToUpper.Contains("PENDING") Then Return True
         Next
-        Return PatchScheduled
+        Return False
     End Function
 
     ''' <summary>

@@ -41,39 +41,37 @@ L0:
     ''' </summary>
     Public Function Get_Version(ByVal TextVersion As String) As Version
 
-        Dim WorkVariable As Version
-        WorkVariable = Version0
+        Dim Parsed_Version As Version
+        Parsed_Version = Version0
         Dim CharPos As Integer
 
-        Dim ret_version As Version
 
         ' When no separator is left, the whole remainder is converted implicitly into this field
         ' and parsing stops.
-        CharPos = InStr(TextVersion, ".") : If CharPos = 0 Then WorkVariable.Major = TextVersion : GoTo L0
-        If CharPos = 1 Then WorkVariable.Major = 0 Else WorkVariable.Major = CInt(Mid(TextVersion, 1, CharPos - 1))
+        CharPos = InStr(TextVersion, ".") : If CharPos = 0 Then Parsed_Version.Major = TextVersion : GoTo L0
+        If CharPos = 1 Then Parsed_Version.Major = 0 Else Parsed_Version.Major = CInt(Mid(TextVersion, 1, CharPos - 1))
 
         TextVersion = Mid(TextVersion, CharPos + 1)
 
-        CharPos = InStr(TextVersion, ".") : If CharPos = 0 Then WorkVariable.Minor = TextVersion : GoTo L0
-        If CharPos = 1 Then WorkVariable.Minor = 0 Else WorkVariable.Minor = CInt(Mid(TextVersion, 1, CharPos - 1))
+        CharPos = InStr(TextVersion, ".") : If CharPos = 0 Then Parsed_Version.Minor = TextVersion : GoTo L0
+        If CharPos = 1 Then Parsed_Version.Minor = 0 Else Parsed_Version.Minor = CInt(Mid(TextVersion, 1, CharPos - 1))
 
         TextVersion = Mid(TextVersion, CharPos + 1)
 
-        CharPos = InStr(TextVersion, ".") : If CharPos = 0 Then WorkVariable.Build = TextVersion : GoTo L0
-        If CharPos = 1 Then WorkVariable.Build = 0 Else WorkVariable.Build = CInt(Mid(TextVersion, 1, CharPos - 1))
+        CharPos = InStr(TextVersion, ".") : If CharPos = 0 Then Parsed_Version.Build = TextVersion : GoTo L0
+        If CharPos = 1 Then Parsed_Version.Build = 0 Else Parsed_Version.Build = CInt(Mid(TextVersion, 1, CharPos - 1))
 
         TextVersion = Mid(TextVersion, CharPos + 1)
 
         ' The fourth part ends at a space rather than a dot, so any text after the revision is
         ' ignored.
-        CharPos = InStr(TextVersion, " ") : If CharPos = 0 Then WorkVariable.Revision = TextVersion : GoTo L0
-        If CharPos = 1 Then WorkVariable.Revision = 0 Else WorkVariable.Revision = CInt(Mid(TextVersion, 1, CharPos - 1))
+        CharPos = InStr(TextVersion, " ") : If CharPos = 0 Then Parsed_Version.Revision = TextVersion : GoTo L0
+        If CharPos = 1 Then Parsed_Version.Revision = 0 Else Parsed_Version.Revision = CInt(Mid(TextVersion, 1, CharPos - 1))
 
         TextVersion = Mid(TextVersion, CharPos + 1)
 
 L0:
-        ret_version = WorkVariable
-        Return ret_version
+        Return Parsed_Version
     End Function
 
     ''' <summary>
