@@ -216,8 +216,7 @@ Partial Module MainProgram
 
     Public Function Find_in_Direct_Links(update As Package) As String
 
-        Dim Link_x64 As String = ""
-        Dim x86_Link As String = ""
+        Dim Found_Link As String = ""
         Dim Suffix As String = ""
 
         Dim posIN, posV, vVersion, posPlattform As Integer
@@ -262,11 +261,11 @@ Partial Module MainProgram
                     If Suffix.Equals(.ver) Then
                         ' Only one link is returned. If several Foundation flags are set, the
                         ' later one wins, in the order arm, x86, x64.
-                        If Foundation_is_x64 Then Link_x64 = .x64
-                        If Foundation_is_x86 Then Link_x64 = .x86
+                        If Foundation_is_x64 Then Found_Link = .x64
+                        If Foundation_is_x86 Then Found_Link = .x86
                         ' No entry added in this file sets arm, so arm machines get "" for these
                         ' updates.
-                        If Foundation_is_arm Then Link_x64 = .arm
+                        If Foundation_is_arm Then Found_Link = .arm
                         Exit For
                     End If
                 ' The early exit is only valid because Get_Direct_Links has sorted the list
@@ -278,7 +277,7 @@ Partial Module MainProgram
         Next
         ' "" means no entry matched, or the matching entry has no link for this platform, like x86
         ' of 2866029.
-        Return Link_x64
+        Return Found_Link
     End Function
 
 End Module

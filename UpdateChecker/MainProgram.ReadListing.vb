@@ -19,7 +19,7 @@ Partial Module MainProgram
         Try
 
             Dim Finish As Boolean, INILine As String, Daten As Long
-            Dim LineByte As Boolean, EA As Boolean, BF As Boolean
+            Dim KB_Package As Boolean, EA As Boolean, BF As Boolean
             Dim TmpPack As Package
             Dim ascii As New System.Text.ASCIIEncoding
             Dim ReadAllText As System.IO.StreamReader
@@ -328,7 +328,7 @@ Partial Module MainProgram
 
                 EA = False
                 BF = False
-                LineByte = False
+                KB_Package = False
 
                 '_______________________________________________________________________________________________________________________________________________________
                 'Check if the Line starts with Microsoft-Windows- We can extract from these 
@@ -344,14 +344,14 @@ Partial Module MainProgram
 
                 ' if we find Package_for_KB then line is the rest of the Identity
                 If Mid(INILine, 1, Len(TxtPckInfo(15))) = TxtPckInfo(15) Then
-                    LineByte = True
+                    KB_Package = True
                     Line = Mid(TmpPack.Identity, 15)
                 Else
                     ' Any other identity containing "_for_KB" is numbered by the text after it but
                     ' is marked BAD from the start.
                     Teiler = InStr(TmpPack.Identity, "_for_KB")
                     If (Teiler > 0) Then
-                        LineByte = True
+                        KB_Package = True
                         Line = Mid(TmpPack.Identity, Teiler + Len("_for_KB"))
                         TmpPack.StatusOfPack = "BAD"
                     End If
@@ -359,7 +359,7 @@ Partial Module MainProgram
 
                 ' When neither prefix is found, the whole identity is a top-level package matched
                 ' by name below.
-                If (EA = False And LineByte = False) Then          ' Topleavel packages
+                If (EA = False And KB_Package = False) Then          ' Topleavel packages
                     EA = True
                     Line = Mid(TmpPack.Identity, 1)
                 End If
@@ -383,7 +383,7 @@ Partial Module MainProgram
                 End If
 
 
-                If (LineByte) Then
+                If (KB_Package) Then
 
 
                     If (BF = True And (TmpPack.StatusOfPack <> "BAD")) Then
@@ -401,7 +401,7 @@ Partial Module MainProgram
                             ' A name like "123-TopLevel" becomes a top-level package with KB 123
                             ' and is handled in the name table below.
                             If ((temp & "-TopLevel") = TmpPack.Name) Then
-                                LineByte = False
+                                KB_Package = False
                                 EA = True
                                 TmpPack.KB = temp
                             Else

@@ -279,7 +279,7 @@ show_new_version:
         'mind special links if BRITENIX has missing files as backup like for IE11 W8.1 v15
         Dim i As Integer
 
-        Dim sp_ab As String
+        Dim Direct_Download_Link As String
 
         Dim loc_last_filename As String
         Dim loc_filename As String
@@ -302,12 +302,12 @@ show_new_version:
 
         'create links for updates
         Dim anz_up_total As Integer
-        Dim ak_up_j As Integer
+        Dim Linked_updates As Integer
 
         'anz_up starts w +1 so anz points to ehe one before last
         loc_last_filename = ""
         loc_filename = ""
-        ak_up_j = 0
+        Linked_updates = 0
         anz_up_total = Updates_to_Add
 
         While super_ADD(anz_up_total + 1) <> 0
@@ -423,14 +423,14 @@ show_new_version:
 
                     .Down_load_path = .Down_load_path & Chr(34)
 
-                    sp_ab = Find_in_Direct_Links(PackInput(super_ADD(i)))
-                    If sp_ab <> "" Then .Down_load_path = sp_ab
+                    Direct_Download_Link = Find_in_Direct_Links(PackInput(super_ADD(i)))
+                    If Direct_Download_Link <> "" Then .Down_load_path = Direct_Download_Link
 
                 End If
 
 Count_Update:
 
-                ak_up_j = ak_up_j + 1
+                Linked_updates = Linked_updates + 1
 
 Skip_Update_Link:
 
