@@ -181,8 +181,8 @@ Public Class Get_Check_Options2
                 USE_remoteFX.Checked = False
             End If
 
-            ' Setting Checked fires CheckBox_superseded_CheckedChanged, which changes Check_GDR_LDR. The next lines then
-            ' recompute its Enabled state from both parents.
+            ' Setting Checked fires CheckBox_superseded_CheckedChanged, which changes Check_GDR_LDR.
+            ' The next lines then recompute its Enabled state from both parents.
             Me.CheckBox_superseded.Checked = MainProgram.Check_for_superseded
 
             Me.Check_GDR_LDR.Enabled = MainProgram.Check_for_superseded And Me.CheckBox_BF.Checked
